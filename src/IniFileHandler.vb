@@ -29,7 +29,7 @@ Public Class IniFileHandler
 	Public Declare Function GetPrivateProfileStringByByteArray Lib "KERNEL32.DLL" _
 		Alias "GetPrivateProfileStringA" ( _
 			<MarshalAs(UnmanagedType.VBByRefStr)> ByRef lpAppName As String, _
-			<MarshalAs(UnmanagedType.VBByRefStr)> ByRef lpKeyName As String, _
+			<MarshalAs(UnmanagedType.LPStr)> ByVal lpKeyName As String, _
 			<MarshalAs(UnmanagedType.VBByRefStr)> ByRef lpDefault As String, _
 			ByVal lpReturnedString() As Byte, _
 			ByVal nSize As Integer, _
@@ -50,7 +50,7 @@ Public Class IniFileHandler
 	Public Declare Function WritePrivateProfileString Lib "KERNEL32.DLL" _
 		Alias "WritePrivateProfileStringA" ( _
 			<MarshalAs(UnmanagedType.VBByRefStr)> ByRef lpAppName As String, _
-			<MarshalAs(UnmanagedType.VBByRefStr)> ByRef lpKeyName As String, _
+			<MarshalAs(UnmanagedType.LPStr)> ByVal lpKeyName As String, _
 			<MarshalAs(UnmanagedType.VBByRefStr)> ByRef lpString As String, _
 			<MarshalAs(UnmanagedType.VBByRefStr)> ByRef lpFileName As String _
 		) As Integer
