@@ -15,9 +15,6 @@ Public MustInherit Class TempFolderTest
 
 	Public Sub Dispose() Implements IDisposable.Dispose
 		Directory.SetCurrentDirectory(Path.GetTempPath())
-		For Each strFile As String In Directory.GetFiles(root, "*", SearchOption.AllDirectories)
-			File.SetAttributes(strFile, FileAttributes.Normal)
-		Next
 		Directory.Delete(root, True)
 	End Sub
 
