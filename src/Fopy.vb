@@ -138,7 +138,7 @@ Public NotInheritable Class Fopy
 
 		'コピー先フォルダ作成
 		Dim strNewDir As String = _
-			strOutputDir & directoryDelimtor & Me.GetFileDirName(strInputDir)
+			strOutputDir & directoryDelimtor & Me.GetFileDirName(strInputDir.TrimEnd(directoryDelimtor))
 		Directory.CreateDirectory(strNewDir)
 		' Every created folder is counted, including the top one; RemoveEmptyFolder subtracts
 		' the folders it deletes.

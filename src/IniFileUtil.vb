@@ -13,8 +13,8 @@ Public Class IniFileUtil
 
 		'各々の情報を取得
 		Dim buf As StringBuilder = New StringBuilder(2048)
-		' 257 bytes, since VB array bounds are inclusive. A longer key list is cut off.
-		Dim byteArrayBuf(256) As Byte
+		' 32767 bytes, since VB array bounds are inclusive, so a long key list is not cut off.
+		Dim byteArrayBuf(32766) As Byte
 
 		Dim _returnedValue As Integer
 

@@ -70,7 +70,8 @@ Public NotInheritable Class WildCardMatching
             ' pattern "xxx*" :remove wild card: -1
             result = input.StartsWith(parts(0))
         Else
-            result = (input.EndsWith(parts(1)) AndAlso input.StartsWith(parts(0)))
+            result = (parts(0).Length + parts(1).Length <= input.Length _
+                AndAlso input.EndsWith(parts(1)) AndAlso input.StartsWith(parts(0)))
         End If
 
         Return result

@@ -144,6 +144,8 @@ Public Class WinMain
         '各チェックを行う
         If Not System.IO.Directory.Exists(fromFolder) Then
             MessageBox.Show("コピー元フォルダが存在しません。")
+            Cursor.Current = Cursors.Default
+            Exit Sub
         End If
 
         '出力フォルダの指定があった場合

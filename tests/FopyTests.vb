@@ -75,6 +75,18 @@ Public Class FopyTests
 	End Sub
 
 	<Fact>
+	Public Sub SourceEndingWithTheDelimiterIsCopiedUnderItsName()
+		Dim copyFile As New Fopy(Path.DirectorySeparatorChar)
+		copyFile.FromFolder = source & Path.DirectorySeparatorChar
+		copyFile.ToFolder = target
+		copyFile.OptionInfo = New OptionInfo(Path.Combine(root, "fopy.ini"))
+		copyFile.OptionInfo.MatchPattern.Add("*.txt")
+
+		Assert.True(copyFile.Execute())
+		Assert.Equal(New String() {copied}, Directory.GetFileSystemEntries(target))
+	End Sub
+
+	<Fact>
 	Public Sub MissingSourceFolderCopiesNothing()
 		Dim copyFile As New Fopy(Path.DirectorySeparatorChar)
 		copyFile.FromFolder = Path.Combine(root, "missing")
