@@ -10,7 +10,7 @@ Public NotInheritable Class Fopy
 	'プライベートメンバー
 
 	'ディレクトリ区切り文字
-	Private ReadOnly directoryDelimtor As Char
+	Private ReadOnly directoryDelimiter As Char
 
 	'コピー元ディレクトリ
 	Private strFromFolder As String
@@ -75,9 +75,9 @@ Public NotInheritable Class Fopy
 	End Property
 
 	'コンストラクタ
-	Public Sub New(ByVal _directoryDelimtor As Char)
+	Public Sub New(ByVal _directoryDelimiter As Char)
 
-		directoryDelimtor = _directoryDelimtor
+		directoryDelimiter = _directoryDelimiter
 
 	End Sub
 
@@ -138,7 +138,7 @@ Public NotInheritable Class Fopy
 
 		'コピー先フォルダ作成
 		Dim strNewDir As String = _
-			strOutputDir & directoryDelimtor & Me.GetFileDirName(strInputDir.TrimEnd(directoryDelimtor))
+			strOutputDir & directoryDelimiter & Me.GetFileDirName(strInputDir.TrimEnd(directoryDelimiter))
 		Directory.CreateDirectory(strNewDir)
 		' Every created folder is counted, including the top one; RemoveEmptyFolder subtracts
 		' the folders it deletes.
@@ -172,7 +172,7 @@ Public NotInheritable Class Fopy
 			If Me.IsReleaseFile(strInputFile) Then
 
 				Dim strOutputFile As String = _
-					strOutputDir & directoryDelimtor & Me.GetFileDirName(strInputFile)
+					strOutputDir & directoryDelimiter & Me.GetFileDirName(strInputFile)
 
 				File.Copy(strInputFile, strOutputFile, True)
 				Me.intFileCnt += 1
@@ -215,7 +215,7 @@ Public NotInheritable Class Fopy
 		With strPath
 			' Returns the text after the last delimiter, or the whole string when there is
 			' none. "C:\a\b.txt" gives "b.txt".
-			Return .Substring(.LastIndexOf(directoryDelimtor) + 1)
+			Return .Substring(.LastIndexOf(directoryDelimiter) + 1)
 		End With
 
 	End Function

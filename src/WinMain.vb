@@ -43,7 +43,7 @@ Public Class WinMain
 
     Private optinf As OptionInfo
 
-    Private ReadOnly directoryDelimtor As Char = Path.DirectorySeparatorChar
+    Private ReadOnly directoryDelimiter As Char = Path.DirectorySeparatorChar
 
 #End Region ' メンバー
 
@@ -59,7 +59,7 @@ Public Class WinMain
 
         ' The settings file is looked up in the current working directory, which need not be
         ' the folder holding the executable.
-        optinf = New OptionInfo(Directory.GetCurrentDirectory & directoryDelimtor & inifileName)
+        optinf = New OptionInfo(Directory.GetCurrentDirectory & directoryDelimiter & inifileName)
 
         'iniファイルの読み込み
         optinf.LoadInifile()
@@ -164,7 +164,7 @@ Public Class WinMain
 
         'オブジェクトを生成する
         Dim copyFile As Fopy
-        copyFile = New Fopy(Me.directoryDelimtor)
+        copyFile = New Fopy(Me.directoryDelimiter)
         With copyFile
             .FromFolder = fromFolder
             .ToFolder = toFolder
@@ -318,7 +318,7 @@ Public Class WinMain
         ' Only the first dropped item counts, and it is cut at its last separator, so
         ' "C:\work\a.txt" gives "C:\work". Dropping a folder therefore selects the folder that
         ' contains it, not the folder itself.
-        Me.cboInFolder.Text = strArgs(0).Substring(0, strArgs(0).LastIndexOf(directoryDelimtor))
+        Me.cboInFolder.Text = strArgs(0).Substring(0, strArgs(0).LastIndexOf(directoryDelimiter))
     End Sub
 
     Private Sub cboOutFolder_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles cboOutFolder.DragEnter
@@ -333,7 +333,7 @@ Public Class WinMain
         Dim strArgs As String() = CType(e.Data.GetData(DataFormats.FileDrop, False), String())
         ' Same rule as the source combo: the parent of the first dropped item becomes the
         ' target text.
-        Me.cboOutFolder.Text = strArgs(0).Substring(0, strArgs(0).LastIndexOf(directoryDelimtor))
+        Me.cboOutFolder.Text = strArgs(0).Substring(0, strArgs(0).LastIndexOf(directoryDelimiter))
     End Sub
 
     Private Sub tabCtrl_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabCtrl.GotFocus
