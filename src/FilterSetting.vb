@@ -99,7 +99,7 @@ Public Class FilterSetting
 	End Sub
 
 	'対象ファイル削除
-	Private Sub btnDelele_Click( _
+	Private Sub btnDelete_Click( _
 		ByVal sender As System.Object, _
 		ByVal e As System.EventArgs) _
 		Handles btnDelete.Click
