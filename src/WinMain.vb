@@ -182,7 +182,7 @@ Public Class WinMain
 
             ' The upper bound is 7, so the array holds 8 parts, joined without separators into
             ' the completion message.
-            Dim strDrived As String() = New String(7) { _
+            Dim strMessageParts As String() = New String(7) { _
                         "完了しました。", _
                         System.Environment.NewLine, _
                         System.Environment.NewLine, _
@@ -192,7 +192,7 @@ Public Class WinMain
                         "出力ファイル数：", _
                         CStr(copyFile.FileCount) _
                     }
-            MessageBox.Show(String.Concat(strDrived), "フォルダコピー完了")
+            MessageBox.Show(String.Concat(strMessageParts), "フォルダコピー完了")
         End If
         Cursor.Current = Cursors.Default
 
