@@ -196,11 +196,11 @@ Public NotInheritable Class Fopy
 
 		Dim strFileName As String = Me.GetFileDirName(strFilePath)
 
-		Dim _enum As IEnumerator = optinf.MatchPattern.GetEnumerator
-		While (_enum.MoveNext())
+		Dim patternEnum As IEnumerator = optinf.MatchPattern.GetEnumerator
+		While (patternEnum.MoveNext())
 			' The first matching pattern is enough. With CopyAllFile off and no patterns, no
 			' file is copied.
-			If WildCardMatching.IsMatch(strFileName, _enum.Current) Then
+			If WildCardMatching.IsMatch(strFileName, patternEnum.Current) Then
 				Return True
 			End If
 		End While
