@@ -9,7 +9,7 @@ Public Class IniFileUtil
 		ByRef section As String, _
 		ByRef iniFilePath As String) As ArrayList
 
-		Dim myPatternsList As New ArrayList()
+		Dim valueList As New ArrayList()
 
 		'各々の情報を取得
 		Dim buf As StringBuilder = New StringBuilder(2048)
@@ -43,11 +43,11 @@ Public Class IniFileUtil
 					buf.Capacity, _
 					String.Copy(iniFilePath))
 				' Only values are collected, in key order; the key names are discarded.
-				myPatternsList.Add(buf.ToString())
+				valueList.Add(buf.ToString())
 			Next
 		End If
 
-		Return myPatternsList
+		Return valueList
 	End Function
 
 	'指定したsectionのkeyを書込む
@@ -57,12 +57,11 @@ Public Class IniFileUtil
 		ByRef patternList As IList)
 
 		'指定したsectionの情報を削除
-		Dim _returnedValue As Integer = _
-			IniFileHandler.WritePrivateProfileString( _
-				section, _
-				Nothing, _
-				String.Empty, _
-				String.Copy(iniFilePath))
+		IniFileHandler.WritePrivateProfileString( _
+			section, _
+			Nothing, _
+			String.Empty, _
+			String.Copy(iniFilePath))
 
 		'指定したsectionの情報を書き込む
 		Dim iCount As Integer=0
@@ -70,12 +69,11 @@ Public Class IniFileUtil
 		While patternObjEnum.MoveNext()
 			' Keys are written as 0, 1, 2 and so on. Since the section was deleted first,
 			' saving 3 entries over 5 leaves only keys 0 to 2.
-			_returnedValue = _
-				IniFileHandler.WritePrivateProfileString( _
-					section, _
-					iCount, _
-					patternObjEnum.Current, _
-					String.Copy(iniFilePath))
+			IniFileHandler.WritePrivateProfileString( _
+				section, _
+				iCount, _
+				patternObjEnum.Current, _
+				String.Copy(iniFilePath))
 			iCount+=1
 		End While
 
