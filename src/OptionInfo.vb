@@ -106,28 +106,28 @@ Partial Public NotInheritable Class OptionInfo
 	''' <param name="strFilePath">iniファイルのパス</param>
 	Function GetMatchCase(ByRef strFilePath As String) As ArrayList
 		' This reads the given path, which need not be the path held by this instance.
-		Dim pattern As ArrayList = GetKeyArray( _section_match_pattern, strFilePath)
+		Dim patternList As ArrayList = GetKeyArray( _section_match_pattern, strFilePath)
 
 		' 不正なパターンがある場合は除去します。
 		Dim i As Integer
-		Dim temp As String
+		Dim pattern As String
 
 		i = 0
 		' The index advances only for a valid pattern, because removing an invalid one shifts
 		' the next item into position i.
-		Do While i < pattern.Count
+		Do While i < patternList.Count
 
 			' ワイルドカード判定
-			temp = CStr(pattern(i))
-			If WildCardMatching.IsProperPattern(temp) Then 
+			pattern = CStr(patternList(i))
+			If WildCardMatching.IsProperPattern(pattern) Then 
 				i = i + 1
 			Else
 				' 不正なパターンであれば即時除去
-				pattern.Remove(temp)
+				patternList.Remove(pattern)
 			End If
 		Loop
 
-		Return pattern
+		Return patternList
 	End Function
 
 	''' <summary>
